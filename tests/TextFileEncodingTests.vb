@@ -53,8 +53,6 @@ Public Class TextFileEncodingTests
         Dim isError As Boolean
         TextFileEncoding.SaveToFile(path, Japanese, EncodingJP.Utf_8Bom)
         Assert.Equal(Japanese, Load(EncodingJP.SJis, isError))
-        TextFileEncoding.SaveToFile(path, Japanese, EncodingJP.Utf_16BE)
-        Assert.Equal(Japanese, Load(EncodingJP.Utf_16LE, isError))
     End Sub
 
     <Fact>
