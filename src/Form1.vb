@@ -3,7 +3,7 @@ Public Class Form1
     ''' Encoding used by the next save and shown on the status-bar button. It changes only through
     ''' New, a successful load or a drop-down pick.
     ''' </summary>
-    Private Encoding1 As EncodingOperation.EncodingJP
+    Private currentEncoding As EncodingOperation.EncodingJP
     ''' <summary>
     ''' An empty string means no file yet. The File menu keys the reload entries off this value.
     ''' </summary>
@@ -40,8 +40,8 @@ Public Class Form1
 
     Private Sub ActionNew()
         ' A new document always starts as SJIS, whatever was chosen before.
-        Encoding1 = EncodingOperation.EncodingJP.SJis
-        Me.toolStripDropDownButton1.Text = EncodingName(Encoding1)
+        currentEncoding = EncodingOperation.EncodingJP.SJis
+        Me.toolStripDropDownButton1.Text = EncodingName(currentEncoding)
         fileName = ""
         Me.toolStripStatusLabel1.Text = "新規"
         Me.textBox1.Text = ""
@@ -49,7 +49,7 @@ Public Class Form1
     Private Sub ActionLoad(ByVal value As String, ByVal e1 As EncodingOperation.EncodingJP)
         Dim iserror As Boolean
         Dim content As String = EncodingOperation.TextFileEncoding.LoadFromFile(value, e1, True, iserror)
-        ' On failure the text, fileName and Encoding1 all stay as they were, so a failed reload
+        ' On failure the text, fileName and currentEncoding all stay as they were, so a failed reload
         ' leaves the current document intact.
         If iserror Then
             MessageBox.Show("読み込みに失敗しました！")
@@ -58,8 +58,8 @@ Public Class Form1
             Me.toolStripStatusLabel1.Text = fileName
             Me.textBox1.Text = content
             ' e1 is kept exactly as passed, and later saves use it.
-            Encoding1 = e1
-            Me.toolStripDropDownButton1.Text = EncodingName(Encoding1)
+            currentEncoding = e1
+            Me.toolStripDropDownButton1.Text = EncodingName(currentEncoding)
         End If
     End Sub
 
@@ -89,9 +89,9 @@ Public Class Form1
 
     Private Sub menuSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSaveAs.Click
         If Me.saveFileDialog1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-            ' The text is written in Encoding1. fileName changes only on success, so a later
+            ' The text is written in currentEncoding. fileName changes only on success, so a later
             ' reload reads the file just written.
-            If EncodingOperation.TextFileEncoding.SaveToFile(Me.saveFileDialog1.FileName, Me.textBox1.Text, Encoding1) Then
+            If EncodingOperation.TextFileEncoding.SaveToFile(Me.saveFileDialog1.FileName, Me.textBox1.Text, currentEncoding) Then
                 fileName = Me.saveFileDialog1.FileName
                 Me.toolStripStatusLabel1.Text = fileName
             Else
@@ -137,40 +137,40 @@ Public Class Form1
     ''' decoded again. Use the reload menu for that.
     ''' </summary>
     Private Sub ddSJIS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddSJIS.Click
-        Encoding1 = EncodingOperation.EncodingJP.SJis
-        Me.toolStripDropDownButton1.Text = EncodingName(Encoding1)
+        currentEncoding = EncodingOperation.EncodingJP.SJis
+        Me.toolStripDropDownButton1.Text = EncodingName(currentEncoding)
     End Sub
     Private Sub ddEUC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddEUC.Click
-        Encoding1 = EncodingOperation.EncodingJP.EucJp
-        Me.toolStripDropDownButton1.Text = EncodingName(Encoding1)
+        currentEncoding = EncodingOperation.EncodingJP.EucJp
+        Me.toolStripDropDownButton1.Text = EncodingName(currentEncoding)
     End Sub
     Private Sub ddJIS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddJIS.Click
-        Encoding1 = EncodingOperation.EncodingJP.Jis
-        Me.toolStripDropDownButton1.Text = EncodingName(Encoding1)
+        currentEncoding = EncodingOperation.EncodingJP.Jis
+        Me.toolStripDropDownButton1.Text = EncodingName(currentEncoding)
     End Sub
     Private Sub ddU16LE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddU16LE.Click
-        Encoding1 = EncodingOperation.EncodingJP.Utf_16LE
-        Me.toolStripDropDownButton1.Text = EncodingName(Encoding1)
+        currentEncoding = EncodingOperation.EncodingJP.Utf_16LE
+        Me.toolStripDropDownButton1.Text = EncodingName(currentEncoding)
     End Sub
     Private Sub ddU16BE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddU16BE.Click
-        Encoding1 = EncodingOperation.EncodingJP.Utf_16BE
-        Me.toolStripDropDownButton1.Text = EncodingName(Encoding1)
+        currentEncoding = EncodingOperation.EncodingJP.Utf_16BE
+        Me.toolStripDropDownButton1.Text = EncodingName(currentEncoding)
     End Sub
     Private Sub ddUTF8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddUTF8.Click
-        Encoding1 = EncodingOperation.EncodingJP.Utf_8NoBom
-        Me.toolStripDropDownButton1.Text = EncodingName(Encoding1)
+        currentEncoding = EncodingOperation.EncodingJP.Utf_8NoBom
+        Me.toolStripDropDownButton1.Text = EncodingName(currentEncoding)
     End Sub
     Private Sub ddUTF8B_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddUTF8B.Click
-        Encoding1 = EncodingOperation.EncodingJP.Utf_8Bom
-        Me.toolStripDropDownButton1.Text = EncodingName(Encoding1)
+        currentEncoding = EncodingOperation.EncodingJP.Utf_8Bom
+        Me.toolStripDropDownButton1.Text = EncodingName(currentEncoding)
     End Sub
     Private Sub ddUTF7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddUTF7.Click
-        Encoding1 = EncodingOperation.EncodingJP.Utf_7
-        Me.toolStripDropDownButton1.Text = EncodingName(Encoding1)
+        currentEncoding = EncodingOperation.EncodingJP.Utf_7
+        Me.toolStripDropDownButton1.Text = EncodingName(currentEncoding)
     End Sub
     Private Sub ddASCII_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddASCII.Click
-        Encoding1 = EncodingOperation.EncodingJP.Ascii
-        Me.toolStripDropDownButton1.Text = EncodingName(Encoding1)
+        currentEncoding = EncodingOperation.EncodingJP.Ascii
+        Me.toolStripDropDownButton1.Text = EncodingName(currentEncoding)
     End Sub
 
 
