@@ -13,8 +13,8 @@ Public Class Form1
     ''' The labels match the status-bar drop-down item texts. Case Else returns an empty string, so
     ''' a value that matches no case leaves the button blank.
     ''' </summary>
-    Private Function EncodingName(ByVal e As EncodingOperation.EncodingJP) As String
-        Select Case e
+    Private Function EncodingName(ByVal encoding As EncodingOperation.EncodingJP) As String
+        Select Case encoding
             Case EncodingOperation.EncodingJP.Ascii
                 Return "欧文"
             Case EncodingOperation.EncodingJP.SJis
@@ -46,19 +46,19 @@ Public Class Form1
         Me.toolStripStatusLabel1.Text = "新規"
         Me.textBox1.Text = ""
     End Sub
-    Private Sub ActionLoad(ByVal value As String, ByVal e1 As EncodingOperation.EncodingJP)
+    Private Sub ActionLoad(ByVal path As String, ByVal encoding As EncodingOperation.EncodingJP)
         Dim iserror As Boolean
-        Dim content As String = EncodingOperation.TextFileEncoding.LoadFromFile(value, e1, True, iserror)
+        Dim content As String = EncodingOperation.TextFileEncoding.LoadFromFile(path, encoding, True, iserror)
         ' On failure the text, fileName and currentEncoding all stay as they were, so a failed reload
         ' leaves the current document intact.
         If iserror Then
             MessageBox.Show("読み込みに失敗しました！")
         Else
-            fileName = value
+            fileName = path
             Me.toolStripStatusLabel1.Text = fileName
             Me.textBox1.Text = content
-            ' e1 is kept exactly as passed, and later saves use it.
-            currentEncoding = e1
+            ' encoding is kept exactly as passed, and later saves use it.
+            currentEncoding = encoding
             Me.toolStripDropDownButton1.Text = EncodingName(currentEncoding)
         End If
     End Sub
